@@ -47,6 +47,7 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (bDebug = True) Then sLogonServer = "10.0.0.179:100/MyAccounts" Else sLogonServer = "www.addressbook-server.example/MyAccounts"
+        If Environment.GetEnvironmentVariable("RUST_LOGON_SERVER") <> "" Then sLogonServer = Environment.GetEnvironmentVariable("RUST_LOGON_SERVER")
 
         ToolTip1.SetToolTip(txtName, "Enter your name.")
         ToolTip1.SetToolTip(txtPassword, "Enter your password.")

@@ -113,8 +113,8 @@ Public Class frmAddressBook
         TestForm.ShowDialog()
         TestForm.Dispose()
         If sATest = "Remove" Then
-            ListBox1.Items.Remove(ListBox1.SelectedItem)
             ListBox2.Items.Remove(ListBox2.SelectedItem)
+            ListBox1.Items.Remove(ListBox1.SelectedItem)
             sATest = ""
         End If
     End Sub

@@ -1,0 +1,13 @@
+Public NotInheritable Class AboutBox1
+
+    Private Sub AboutBox1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Text = "About " & My.Application.Info.ProductName
+        LabelProductName.Text = My.Application.Info.ProductName
+        LabelVersion.Text = "Version " & My.Application.Info.Version.ToString
+        LabelCopyright.Text = My.Application.Info.Copyright
+    End Sub
+
+    Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+End Class

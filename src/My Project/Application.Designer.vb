@@ -1,0 +1,8 @@
+Namespace My
+    'The start: the application framework opens Form1 as the main form.
+    Partial Friend Class MyApplication
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.RustAddressBook.Form1
+        End Sub
+    End Class
+End Namespace
