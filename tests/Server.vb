@@ -16,6 +16,7 @@ Public Class Server
         sPort = CStr(CType(listener.LocalEndpoint, Net.IPEndPoint).Port)
         listener.Stop()
         Environment.SetEnvironmentVariable("RUST_LOGON_SERVER", "127.0.0.1:" & sPort & "/MyAccounts")
+        Form1.sLogonServer = "127.0.0.1:" & sPort & "/MyAccounts" ' before any Form1 loads, no request goes to the fixed address
         Start("account" & vbTab & "1" & vbTab & "ann" & vbTab & "pw-ann" & vbTab & "ann@example.org" & vbTab & "relay.test",
               "entry" & vbTab & "1" & vbTab & "Office" & vbTab & "111",
               "entry" & vbTab & "1" & vbTab & "Home" & vbTab & "222",
