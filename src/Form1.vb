@@ -18,7 +18,7 @@ Partial Public Class Form1
         tbLogon()
 
     End Sub
-    Protected Sub tbLogon()
+    Protected Async Sub tbLogon()
         Dim sValue As String = txtName.Text
         If sValue = "" Then
 
@@ -34,7 +34,7 @@ Partial Public Class Form1
             Return
         End If
         Button1.Enabled = False
-        Main()
+        Await Main()
         Button1.Enabled = True
 
     End Sub
@@ -42,6 +42,7 @@ Partial Public Class Form1
 
         Dim sForm As New frmSignUp
         sForm.ShowDialog()
+        sForm.Dispose()
 
     End Sub
 
@@ -91,7 +92,7 @@ Partial Public Class Form1
                 Return Nothing
             End If
         Catch ex As Exception
-            sValue = -1
+            sValue = Nothing
         End Try
 
         Return sValue
@@ -107,7 +108,7 @@ Partial Public Class Form1
 
     Private Sub txtPassword_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPassword.KeyPress
 
-        If e.KeyChar = Chr(13) Then 'enter key pressed
+        If e.KeyChar = Chr(13) And Button1.Enabled Then 'enter key pressed while no logon is pending
             tbLogon()
         End If
 
@@ -133,7 +134,7 @@ Partial Public Class Form1
                 sHTML = responseBody
                 httpResponse.Dispose()
             End Using
-        Catch e As HttpRequestException
+        Catch e As Exception
             Console.WriteLine(vbLf & "Exception Caught!")
             Console.WriteLine("Message :{0} ", e.Message)
         End Try
@@ -146,7 +147,7 @@ Partial Public Class Form1
             MsgBox("Logon Failed")
             Return
         End If
-        iTo = iTo - 8
+        iTo = iTo - iFrom
         Dim sCode As String = Mid(sHTML, iFrom, iTo)
         Dim sDecoded() As String = sCode.Split(",")
         sUID = DecryptWithHash(sDecoded(0))

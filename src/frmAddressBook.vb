@@ -167,12 +167,12 @@ Public Class frmAddressBook
         iStart = InStr(sResponse, "<Start>")
         iStart = iStart + 7
         iFinish = InStr(sResponse, "<Finish>")
-        iFinish = iFinish - 9
+        iFinish = iFinish - iStart
 
         Dim scut As String = Mid(sResponse, iStart, iFinish)
         Dim commands = New List(Of String)(scut.Split(","c))
 
-        For i As Integer = 0 To commands.Count - 1
+        For i As Integer = 0 To commands.Count - 2
             tbUpdateListBox(commands(i).ToString)
             i = i + 1
             ListBox2.Items.Add(commands(i).ToString)

@@ -64,6 +64,9 @@ Public Class frmSignUp
 
             Catch ex As System.Exception
                 WriteToEventLogWarning("tbGetInstalledSoftware Post Error " & ex.Message)
+                MsgBox("Sign up failed: " & ex.Message)
+                Button1.Enabled = True
+                Exit Sub
             End Try
 
             If MsgBox("Sign up completed") = MsgBoxResult.Ok Then
@@ -71,28 +74,34 @@ Public Class frmSignUp
             End If
 
         Else
-            Dim request As WebRequest = WebRequest.Create("http://" & Form1.sLogonServer & "/RustUpdateUser.aspx?UID=" & EncryptAndHash(Form1.sUID) & "&Name=" & EncryptAndHash(txtName.Text) & "&Password=" & EncryptAndHash(txtPassword.Text) & "&Email=" & EncryptAndHash(txtEmailAddress.Text) & "&Server=" & EncryptAndHash(txtServer.Text))
-            ' Set the Method property of the request to POST.
-            request.Method = "POST"
-            ' Create POST data and convert it to a byte array.
-            Dim postData As String = "UID=" & EncryptAndHash(Form1.sUID) & "&Name=" & EncryptAndHash(txtName.Text) & "&Password=" & EncryptAndHash(txtPassword.Text) & "&Email=" & EncryptAndHash(txtEmailAddress.Text) & "&Server=" & EncryptAndHash(txtServer.Text)
-            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postData)
-            ' Set the ContentType property of the WebRequest.
-            request.ContentType = "application/x-www-form-urlencoded"
-            ' Set the ContentLength property of the WebRequest.
-            request.ContentLength = byteArray.Length
-            ' Get the request stream.
-            Dim dataStream As Stream = request.GetRequestStream()
-            ' Write the data to the request stream.
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            ' Close the Stream object.
-            dataStream.Close()
-            ' Get the response.
-            Dim response As WebResponse = request.GetResponse()
-            ' Display the status.
-            Console.WriteLine((DirectCast(response, HttpWebResponse)).StatusDescription)
-            ' Close the response.
-            response.Close()
+            Try
+                Dim request As WebRequest = WebRequest.Create("http://" & Form1.sLogonServer & "/RustUpdateUser.aspx?UID=" & EncryptAndHash(Form1.sUID) & "&Name=" & EncryptAndHash(txtName.Text) & "&Password=" & EncryptAndHash(txtPassword.Text) & "&Email=" & EncryptAndHash(txtEmailAddress.Text) & "&Server=" & EncryptAndHash(txtServer.Text))
+                ' Set the Method property of the request to POST.
+                request.Method = "POST"
+                ' Create POST data and convert it to a byte array.
+                Dim postData As String = "UID=" & EncryptAndHash(Form1.sUID) & "&Name=" & EncryptAndHash(txtName.Text) & "&Password=" & EncryptAndHash(txtPassword.Text) & "&Email=" & EncryptAndHash(txtEmailAddress.Text) & "&Server=" & EncryptAndHash(txtServer.Text)
+                Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postData)
+                ' Set the ContentType property of the WebRequest.
+                request.ContentType = "application/x-www-form-urlencoded"
+                ' Set the ContentLength property of the WebRequest.
+                request.ContentLength = byteArray.Length
+                ' Get the request stream.
+                Dim dataStream As Stream = request.GetRequestStream()
+                ' Write the data to the request stream.
+                dataStream.Write(byteArray, 0, byteArray.Length)
+                ' Close the Stream object.
+                dataStream.Close()
+                ' Get the response.
+                Dim response As WebResponse = request.GetResponse()
+                ' Display the status.
+                Console.WriteLine((DirectCast(response, HttpWebResponse)).StatusDescription)
+                ' Close the response.
+                response.Close()
+            Catch ex As System.Exception
+                MsgBox("Settings not saved: " & ex.Message)
+                Button1.Enabled = True
+                Exit Sub
+            End Try
             If MsgBox("Settings Saved") = MsgBoxResult.Ok Then
                 Me.Close()
             End If

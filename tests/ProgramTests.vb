@@ -125,27 +125,34 @@ Public Class ProgramTests
     End Sub
 
     <Test>
-    Public Sub SignUpRefusesPasswordsThatDontMatch()
+    Public Sub SignUpRefusesPasswordsThatDontMatchAndSaysWhenTheServerFails()
         Using logon As New Form1
             logon.Show()
             Drive(AddressOf logon.Button2.PerformClick, Sub(form) SignUp(form, "dan", "pw-dan", "pw-other"), AddressOf PressOk)
+            Server.StopServer()
+            Drive(AddressOf logon.Button2.PerformClick, Sub(form) SignUp(form, "dan", "pw-dan", "pw-dan"), AddressOf PressOk)
+            Server.Start()
         End Using
-        Assert.That(Messages, [Is].EqualTo({"Passwords dont match"}))
+        Assert.That(Messages.Select(Function(sMessage) sMessage.Split(":"c)(0)), [Is].EqualTo({"Passwords dont match", "Sign up failed"}))
         Assert.That(File.ReadAllText(Server.DataFile), Does.Not.Contain("dan"))
     End Sub
 
     <Test>
-    Public Sub LogOnRefusesAnEmptyNameAndAWrongPassword()
+    Public Sub LogOnRefusesAnEmptyNameAWrongPasswordAndAnUnreadableAnswer()
         Using logon As New Form1
             logon.Show()
             logon.txtPassword.Text = "pw-ann"
             Drive(AddressOf logon.Button1.PerformClick, AddressOf PressOk)
             logon.txtName.Text = "ann"
             logon.txtPassword.Text = "wrong"
-            Drive(AddressOf logon.Button1.PerformClick, AddressOf PressOk)
+            Drive(Sub() ' click, then Enter while that logon is pending: one logon
+                      logon.Button1.PerformClick()
+                      GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(logon.txtPassword, {New KeyPressEventArgs(Chr(13))})
+                  End Sub, AddressOf PressOk)
             Assert.That(Messages, [Is].EqualTo({"Please enter a user name", "Logon Failed"}))
             Assert.That(logon.Visible)
         End Using
+        Assert.That(Form1.DecryptWithHash("not encoded"), [Is].Null)
     End Sub
 
     <Test>
@@ -157,10 +164,13 @@ Public Class ProgramTests
                   shown = settings.Text & " " & settings.txtName.Text & " " & settings.txtEmailAddress.Text & " " & settings.txtServer.Text
                   settings.txtPasswordAgain.Text = settings.txtPassword.Text
                   settings.txtServer.Text = "relay.new"
+                  Server.StopServer()
                   settings.Button1.PerformClick()
-              End Sub, AddressOf PressOk)
+                  Server.Start()
+                  settings.Button1.PerformClick()
+              End Sub, AddressOf PressOk, AddressOf PressOk)
         Assert.That(shown, [Is].EqualTo("Edit Settings eve eve@example.org relay.old"))
-        Assert.That(Messages, [Is].EqualTo({"Settings Saved"}))
+        Assert.That(Messages.Select(Function(sMessage) sMessage.Split(":"c)(0)), [Is].EqualTo({"Settings not saved", "Settings Saved"}))
         Assert.That(File.ReadAllLines(Server.DataFile), Has.Member("account" & vbTab & "3" & vbTab & "eve" & vbTab & "pw-eve" & vbTab & "eve@example.org" & vbTab & "relay.new"))
     End Sub
 

@@ -52,11 +52,7 @@ Module AddressBookServer
                 Return "<Start>" & EncryptAndHash(account(0)) & "," & EncryptAndHash(account(4)) & "," & EncryptAndHash(account(3)) & "<Finish>"
             Case "RustGetAddress.aspx"
                 Dim sUID As String = Field(request, "UID")
-                Dim sList As New StringBuilder("<Start>")
-                For Each entry() As String In entries.Where(Function(en) en(0) = sUID)
-                    sList.Append(entry(1) & "," & entry(2) & ",")
-                Next
-                Return sList.Append("<Finish>").ToString()
+                Return "<Start>" & String.Join(",", entries.Where(Function(en) en(0) = sUID).Select(Function(en) en(1) & "," & en(2))) & "<Finish>"
             Case "RustForgotPassword.aspx"
                 Dim sEmail As String = Field(request, "Email")
                 Dim account() As String = accounts.FirstOrDefault(Function(a) a(3) = sEmail)
