@@ -11,7 +11,7 @@ Public Class frmAddress
             txtAddress.Focus()
             Exit Sub
         End If
-        frmAddressBook.sATest = Button1.Text
+        frmAddressBook.sAction = Button1.Text
         frmAddressBook.sName = txtName.Text
         frmAddressBook.sAddress = txtAddress.Text
         Me.Close()

@@ -1,7 +1,7 @@
 Imports System.Net.Http
 
 Public Class frmAddressBook
-    Public Shared sATest As String = ""
+    Public Shared sAction As String = ""
     Public Shared sName As String = ""
     Public Shared sAddress As String = ""
     Private Shared ReadOnly client As New HttpClient()
@@ -68,13 +68,13 @@ Public Class frmAddressBook
     End Sub
     'Function to add to address book
     Private Sub AddAddressToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddAddressToolStripMenuItem.Click
-        Dim TestForm As New frmAddress
-        TestForm.ShowDialog()
-        TestForm.Dispose()
-        If sATest = "Add" Then
+        Dim AddressForm As New frmAddress
+        AddressForm.ShowDialog()
+        AddressForm.Dispose()
+        If sAction = "Add" Then
             ListBox1.Items.Add(sName)
             ListBox2.Items.Add(sAddress)
-            sATest = ""
+            sAction = ""
             sName = ""
             sAddress = ""
         End If
@@ -82,16 +82,16 @@ Public Class frmAddressBook
     'Function to edit address book
     Private Sub EditAddressToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditAddressToolStripMenuItem.Click
         If ListBox1.SelectedIndex = -1 Then Exit Sub
-        Dim TestForm As New frmAddress
-        TestForm.txtName.Text = ListBox1.SelectedItem.ToString
-        TestForm.txtAddress.Text = ListBox2.SelectedItem.ToString
-        TestForm.Button1.Text = "Edit"
-        TestForm.ShowDialog()
-        TestForm.Dispose()
-        If sATest = "Edit" Then
+        Dim AddressForm As New frmAddress
+        AddressForm.txtName.Text = ListBox1.SelectedItem.ToString
+        AddressForm.txtAddress.Text = ListBox2.SelectedItem.ToString
+        AddressForm.Button1.Text = "Edit"
+        AddressForm.ShowDialog()
+        AddressForm.Dispose()
+        If sAction = "Edit" Then
             ListBox2.Items.Remove(ListBox2.SelectedItem)
             ListBox1.Items.Remove(ListBox1.SelectedItem)
-            sATest = ""
+            sAction = ""
             ListBox1.Items.Add(sName)
             ListBox2.Items.Add(sAddress)
             sName = ""
@@ -106,16 +106,16 @@ Public Class frmAddressBook
     'Funtion to remove from addressBook
     Private Sub RemoveAddressToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveAddressToolStripMenuItem.Click
         If ListBox1.SelectedIndex = -1 Then Exit Sub
-        Dim TestForm As New frmAddress
-        TestForm.txtName.Text = ListBox1.SelectedItem.ToString
-        TestForm.txtAddress.Text = ListBox2.SelectedItem.ToString
-        TestForm.Button1.Text = "Remove"
-        TestForm.ShowDialog()
-        TestForm.Dispose()
-        If sATest = "Remove" Then
+        Dim AddressForm As New frmAddress
+        AddressForm.txtName.Text = ListBox1.SelectedItem.ToString
+        AddressForm.txtAddress.Text = ListBox2.SelectedItem.ToString
+        AddressForm.Button1.Text = "Remove"
+        AddressForm.ShowDialog()
+        AddressForm.Dispose()
+        If sAction = "Remove" Then
             ListBox2.Items.Remove(ListBox2.SelectedItem)
             ListBox1.Items.Remove(ListBox1.SelectedItem)
-            sATest = ""
+            sAction = ""
         End If
     End Sub
 
@@ -131,11 +131,11 @@ Public Class frmAddressBook
     End Function
     'Function to change the settings
     Private Sub SettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SettingsToolStripMenuItem.Click
-        Dim TestForm As New frmSignUp
-        TestForm.Text = "Edit Settings"
-        TestForm.Button1.Text = "Save Settings"
-        TestForm.ShowDialog()
-        TestForm.Dispose()
+        Dim SettingsForm As New frmSignUp
+        SettingsForm.Text = "Edit Settings"
+        SettingsForm.Button1.Text = "Save Settings"
+        SettingsForm.ShowDialog()
+        SettingsForm.Dispose()
     End Sub
     'Function to show the About box
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
@@ -170,12 +170,12 @@ Public Class frmAddressBook
         iFinish = iFinish - iStart
 
         Dim scut As String = Mid(sResponse, iStart, iFinish)
-        Dim commands = New List(Of String)(scut.Split(","c))
+        Dim entries = New List(Of String)(scut.Split(","c))
 
-        For i As Integer = 0 To commands.Count - 2
-            tbUpdateListBox(commands(i).ToString)
+        For i As Integer = 0 To entries.Count - 2
+            tbUpdateListBox(entries(i).ToString)
             i = i + 1
-            ListBox2.Items.Add(commands(i).ToString)
+            ListBox2.Items.Add(entries(i).ToString)
         Next
     End Function
 

@@ -86,7 +86,7 @@ Public Class ProgramTests
 
     <Test>
     Public Sub AddressDialogRefusesAnEmptyNameOrAddress()
-        frmAddressBook.sATest = ""
+        frmAddressBook.sAction = ""
         Using dialog As New frmAddress
             Drive(Sub() dialog.ShowDialog(), Sub(form)
                                                 Fill(form, "", "1", New List(Of String))
@@ -95,7 +95,7 @@ Public Class ProgramTests
                                             End Sub, AddressOf PressOk, AddressOf PressOk)
         End Using
         Assert.That(Messages, [Is].EqualTo({"Please enter a name", "Please enter an address"}))
-        Assert.That(frmAddressBook.sATest, [Is].EqualTo(""))
+        Assert.That(frmAddressBook.sAction, [Is].EqualTo(""))
     End Sub
 
     <Test>
