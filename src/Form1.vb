@@ -132,7 +132,6 @@ Partial Public Class Form1
                 Dim responseBody As String = Await httpResponse.Content.ReadAsStringAsync()
                 Console.WriteLine(responseBody)
                 sHTML = responseBody
-                httpResponse.Dispose()
             End Using
         Catch e As Exception
             Console.WriteLine(vbLf & "Exception Caught!")

@@ -23,17 +23,16 @@ Public Class frmAddressBook
     'Function to load rustdesk if selected address from the addressbook
     Protected Sub tbRun()
         ListBox2.SelectedIndex = ListBox1.SelectedIndex
-        Dim myProcess = New Process()
         If Form1.bDebug = True Then
-            myProcess = Process.Start("C:\Program Files\RustDesk\RustDesk.exe", "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString) + " --set-relay-server relay.example")
+            Process.Start("C:\Program Files\RustDesk\RustDesk.exe", "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString) + " --set-relay-server relay.example")
         Else
             Dim fName As String = "RustDesk.exe"
             Dim Path2 As String = Application.StartupPath.TrimEnd("\"c) & "\" & fName
 
             If Form1.sServer <> "" Then
-                myProcess = Process.Start(Path2, "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString) + " --set-relay-server " + QuoteArgument(Form1.sServer))
+                Process.Start(Path2, "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString) + " --set-relay-server " + QuoteArgument(Form1.sServer))
             Else
-                myProcess = Process.Start(Path2, "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString))
+                Process.Start(Path2, "--connect " + QuoteArgument(ListBox2.SelectedItem.ToString))
             End If
         End If
     End Sub
@@ -153,7 +152,7 @@ Public Class frmAddressBook
         Dim iFinish As Integer = 0
         Dim sResponse As String = ""
         Try
-            Using response As HttpResponseMessage = Await client.GetAsync("http://" & Form1.sLogonServer & "/RustGetAddress.aspx?UID=" & EncryptAndHash((Form1.sUID)))
+            Using response As HttpResponseMessage = Await client.GetAsync("http://" & Form1.sLogonServer & "/RustGetAddress.aspx?UID=" & EncryptAndHash(Form1.sUID))
                 response.EnsureSuccessStatusCode()
                 Dim responseBody As String = Await response.Content.ReadAsStringAsync()
 
@@ -173,9 +172,9 @@ Public Class frmAddressBook
         Dim entries = New List(Of String)(scut.Split(","c))
 
         For i As Integer = 0 To entries.Count - 2
-            tbUpdateListBox(entries(i).ToString)
+            tbUpdateListBox(entries(i))
             i = i + 1
-            ListBox2.Items.Add(entries(i).ToString)
+            ListBox2.Items.Add(entries(i))
         Next
     End Function
 

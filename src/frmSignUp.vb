@@ -58,7 +58,7 @@ Public Class frmSignUp
                 ' Get the response.
                 Dim response As WebResponse = request.GetResponse()
                 ' Display the status.
-                Console.WriteLine((DirectCast(response, HttpWebResponse)).StatusDescription)
+                Console.WriteLine(DirectCast(response, HttpWebResponse).StatusDescription)
                 ' Close the response.
                 response.Close()
 
@@ -94,7 +94,7 @@ Public Class frmSignUp
                 ' Get the response.
                 Dim response As WebResponse = request.GetResponse()
                 ' Display the status.
-                Console.WriteLine((DirectCast(response, HttpWebResponse)).StatusDescription)
+                Console.WriteLine(DirectCast(response, HttpWebResponse).StatusDescription)
                 ' Close the response.
                 response.Close()
             Catch ex As System.Exception
