@@ -108,7 +108,7 @@ Partial Public Class Form1
 
     Private Sub txtPassword_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPassword.KeyPress
 
-        If e.KeyChar = Chr(13) And Button1.Enabled Then 'enter key pressed while no logon is pending
+        If e.KeyChar = ControlChars.Cr And Button1.Enabled Then 'enter key pressed while no logon is pending
             tbLogon()
         End If
 
